@@ -258,6 +258,7 @@ Public Class Form1
     Private Sub Show2()
         GroupBox1.Hide()
         GroupBox2.Show()
+        Button12.Show()
         GroupBox3.Hide()
         Button11.Hide()
         GroupBox5.Hide()

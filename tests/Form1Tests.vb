@@ -149,6 +149,8 @@ Public Class Form1Tests
         Click("Button14")
         Assert.Equal({"/k Dism.exe /export-image /SourceImageFile:" & esd & " /SourceIndex:3 /DestinationImageFile:" & wim & " /Compress:Max /CheckIntegrity"}, Commands())
         Assert.True(Find("GroupBox3").Visible)
+        Click("Button11")
+        Assert.True(Find("Button12").Visible)
     End Sub
 
     <Fact>
