@@ -19,7 +19,7 @@ Public Class Form1
     ''' </summary>
     Private ReadOnly Proc As New Process()
 
-    Private Sub Form4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CenterToScreen()
         ' Sets the starting layout to the main menu.
         Hide0()
