@@ -13,7 +13,7 @@ Public Class Form1
     ''' previous argument. The default matches CheckBox1, which starts checked, and
     ''' CheckBox1_CheckedChanged keeps the two in step afterwards.
     ''' </summary>
-    Private la As String = " /LimitAccess"
+    Private LimitAccess As String = " /LimitAccess"
     ''' <summary>
     ''' Shared by every handler and reused for each run. It is created once and never replaced.
     ''' </summary>
@@ -66,7 +66,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Proc.StartInfo.Arguments = ("/k Dism.exe /Online /Cleanup-Image /RestoreHealth" + la)
+        Proc.StartInfo.Arguments = ("/k Dism.exe /Online /Cleanup-Image /RestoreHealth" + LimitAccess)
         Go()
         ' Go returns only after the console closes, so the group stays on screen until then.
         GroupBox1.Hide()
@@ -85,7 +85,7 @@ Public Class Form1
             ' For example, D:\sources\install.wim with index 2 and LimitAccess on gives
             ' /source:wim:"D:\sources\install.wim":2 /LimitAccess. CStr turns the Decimal 2 into
             ' "2", and the control allows 1 to 9.
-            Proc.StartInfo.Arguments = ("/k Dism.exe /Online /Cleanup-Image /RestoreHealth /source:wim:" + Inputfile + ":" + CStr(NumericUpDown1.Value) + la)
+            Proc.StartInfo.Arguments = ("/k Dism.exe /Online /Cleanup-Image /RestoreHealth /source:wim:" + Inputfile + ":" + CStr(NumericUpDown1.Value) + LimitAccess)
             Go()
         End If
         ' Runs whether or not a file was chosen, so cancelling also closes the group.
@@ -102,7 +102,7 @@ Public Class Form1
         If (objOpenFileDialog.ShowDialog() = DialogResult.OK) Then
             Inputfile = """" + objOpenFileDialog.FileName + """"
             ' Built like the wim source, but with the esd: prefix.
-            Proc.StartInfo.Arguments = ("/k Dism.exe /Online /Cleanup-Image /RestoreHealth /source:esd:" + Inputfile + ":" + CStr(NumericUpDown1.Value) + la)
+            Proc.StartInfo.Arguments = ("/k Dism.exe /Online /Cleanup-Image /RestoreHealth /source:esd:" + Inputfile + ":" + CStr(NumericUpDown1.Value) + LimitAccess)
             Go()
         End If
         GroupBox1.Hide()
@@ -227,8 +227,8 @@ Public Class Form1
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         ' The empty string drops the switch, so RestoreHealth may also use Windows Update sources.
         If CheckBox1.Checked Then
-            la = " /LimitAccess"
-        Else la = ""
+            LimitAccess = " /LimitAccess"
+        Else LimitAccess = ""
         End If
     End Sub
 
