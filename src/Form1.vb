@@ -22,7 +22,7 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CenterToScreen()
         ' Sets the starting layout to the main menu.
-        Hide0()
+        ShowMainMenu()
         With Proc.StartInfo
             ' /k in each argument string keeps the console open after the command ends, so its
             ' output stays readable. Handlers set only Arguments, so these settings stay the same
@@ -33,32 +33,32 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Hide0()
+        ShowMainMenu()
         Proc.StartInfo.Arguments = ("/k Dism.exe /Online /Cleanup-Image /CheckHealth")
         Go()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Hide0()
+        ShowMainMenu()
         Proc.StartInfo.Arguments = ("/k Dism.exe /Online /Cleanup-Image /ScanHealth")
         Go()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Hide0()
+        ShowMainMenu()
         ' Only opens the restore source choices. The command itself runs from Button6, Button7 or
         ' Button8.
         GroupBox1.Show()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Hide0()
+        ShowMainMenu()
         Proc.StartInfo.Arguments = ("/k Dism.exe /Online /Cleanup-Image /AnalyzeComponentStore")
         Go()
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Hide0()
+        ShowMainMenu()
         GroupBox4.Show()
         ' Keeps the StartComponentCleanup box fixed. Button16 always sends that switch whatever
         ' the box shows.
@@ -108,7 +108,7 @@ Public Class Form1
         GroupBox1.Hide()
     End Sub
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
-        Hide0()
+        ShowMainMenu()
         Proc.StartInfo.Arguments = ("/k Sfc /ScanNow")
         Go()
     End Sub
@@ -116,7 +116,7 @@ Public Class Form1
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         ' Returns to the main menu before the dialog opens, so cancelling leaves the main menu
         ' showing.
-        Hide0()
+        ShowMainMenu()
         Dim objOpenFileDialog As New OpenFileDialog With {
             .Title = "Open File",
             .Multiselect = False,
@@ -131,7 +131,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
-        Show2()
+        ShowMenu2()
     End Sub
 
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
@@ -192,14 +192,14 @@ Public Class Form1
         Proc.StartInfo.Arguments = ("/k Dism.exe /export-image /SourceImageFile:" + Inputfile + " /SourceIndex:" + CStr(NumericUpDown2.Value) + " /DestinationImageFile:" + Outputfile + " /Compress:Max /CheckIntegrity")
         Go()
         ' Runs only after the console closes, and then returns to the main menu.
-        Hide0()
+        ShowMainMenu()
     End Sub
 
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
-        Hide0()
+        ShowMainMenu()
     End Sub
     Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
-        ' The three reserved storage buttons sit in GroupBox2, which only Show2 makes visible, so
+        ' The three reserved storage buttons sit in GroupBox2, which only ShowMenu2 makes visible, so
         ' they do not change the layout.
         Proc.StartInfo.Arguments = ("/k Dism.exe /Online /Get-ReservedStorageState")
         Go()
@@ -237,7 +237,7 @@ Public Class Form1
     ''' the Online, Other and Menu 2 controls. Selecting PictureBox1 moves focus off the button that
     ''' was clicked.
     ''' </summary>
-    Private Sub Hide0()
+    Private Sub ShowMainMenu()
         PictureBox1.Select()
         Button14.Hide()
         Button15.Hide()
@@ -251,11 +251,11 @@ Public Class Form1
         GroupBox5.Show()
     End Sub
     ''' <summary>
-    ''' Menu 2 layout, the mirror of Hide0. It shows the offline image and reserved storage groups
+    ''' Menu 2 layout, the mirror of ShowMainMenu. It shows the offline image and reserved storage groups
     ''' plus the Main Menu button, and hides the Online and Other groups. Button14 stays hidden
     ''' until Button13 has collected both paths.
     ''' </summary>
-    Private Sub Show2()
+    Private Sub ShowMenu2()
         GroupBox1.Hide()
         GroupBox2.Show()
         Button12.Show()
