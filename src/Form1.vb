@@ -159,14 +159,14 @@ Public Class Form1
         ' These controls are hidden even if a dialog below is cancelled.
         GroupBox2.Hide()
         Button12.Hide()
-        Dim objOpenFileDialog2 As New OpenFileDialog With {
+        Dim objOpenFileDialog As New OpenFileDialog With {
             .Title = "Open File",
             .Multiselect = False,
             .DefaultExt = "esd",
             .Filter = "esd Files|*.esd"
         }
-        If (objOpenFileDialog2.ShowDialog() = DialogResult.OK) Then
-            Inputfile = """" + objOpenFileDialog2.FileName + """"
+        If (objOpenFileDialog.ShowDialog() = DialogResult.OK) Then
+            Inputfile = """" + objOpenFileDialog.FileName + """"
             ' Opens only after a source was chosen. Cancelling either dialog leaves Button14
             ' hidden, so no export can start without both paths.
             Dim objSaveFileDialog As New SaveFileDialog With {
